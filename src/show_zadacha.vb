@@ -1,0 +1,7 @@
+Option Strict On
+Option Explicit On
+
+Public Class show_zadacha
+
+
+End Class
