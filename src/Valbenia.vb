@@ -7,7 +7,7 @@ Public Class Valbenia
     Public Shared cloasedd As Boolean
 
     Public Shared Function connect_mysql(ByVal server As String, ByVal user As String, ByVal password As String, ByVal port As Integer, ByVal database As String) As MySqlConnection
-        Dim connectionString As String = "server=" & server & ";charset=cp1251;" & _
+        Dim connectionString As String = "server=" & server & ";port=" & port & ";charset=cp1251;" & _
                                          "User Id=" & user & ";password=" & password & ";" & _
                                          "Persist Security Info=True;" & _
                                          "database=" & database
