@@ -17,7 +17,7 @@ Public Class InformerTests
         Settings.suser = "anna"
         Settings.spassword = "secret"
         For Each table As String In {"USERS", "SOTRUDNIKI", "ZADACHI", "ZADACHI_USERS_KNOW"}
-            Insert("DELETE FROM " & table)
+            Execute("DELETE FROM " & table)
         Next
     End Sub
 
@@ -26,7 +26,7 @@ Public Class InformerTests
         Forms.show_zadacha = Nothing
     End Sub
 
-    Private Function Insert(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
+    Private Function Execute(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
         Using conn As MySqlConnection = Valbenia.return_conncection()
             conn.Open()
             Dim command As New MySqlCommand(sql, conn)
@@ -44,7 +44,7 @@ Public Class InformerTests
 
     <Fact>
     Public Sub Form1_LogsTheSiteUserInAndStartsPolling()
-        Dim id As Integer = Insert("INSERT INTO USERS (LOGIN, PASSWORD) VALUES (@p0, @p1)", "anna", "secret")
+        Dim id As Integer = Execute("INSERT INTO USERS (LOGIN, PASSWORD) VALUES (@p0, @p1)", "anna", "secret")
         Forms.Form1.Show()
         Assert.Equal(id, Valbenia.user_id)
         Assert.True(Forms.Form1.Timer1.Enabled)
@@ -57,21 +57,21 @@ Public Class InformerTests
 
     <Fact>
     Public Sub Proverka_ShowsUnseenTasksOfTheUsersEmployeeOnly()
-        Dim user As Integer = Insert("INSERT INTO USERS (LOGIN, PASSWORD) VALUES (@p0, @p1)", "anna", "secret")
-        Dim other As Integer = Insert("INSERT INTO SOTRUDNIKI (ID_USER) VALUES (@p0)", user + 1)
-        Insert("INSERT INTO ZADACHI (ID_SOTRUDNIK) VALUES (@p0)", other)
-        Dim sotrudnik As Integer = Insert("INSERT INTO SOTRUDNIKI (ID_USER) VALUES (@p0)", user)
+        Dim user As Integer = Execute("INSERT INTO USERS (LOGIN, PASSWORD) VALUES (@p0, @p1)", "anna", "secret")
+        Dim other As Integer = Execute("INSERT INTO SOTRUDNIKI (ID_USER) VALUES (@p0)", user + 1)
+        Execute("INSERT INTO ZADACHI (ID_SOTRUDNIK) VALUES (@p0)", other)
+        Dim sotrudnik As Integer = Execute("INSERT INTO SOTRUDNIKI (ID_USER) VALUES (@p0)", user)
         Valbenia.user_id = user
         Valbenia.proverka()
         Assert.False(Forms.show_zadacha.Visible)
 
-        Dim task As Integer = Insert("INSERT INTO ZADACHI (ID_SOTRUDNIK) VALUES (@p0)", sotrudnik)
+        Dim task As Integer = Execute("INSERT INTO ZADACHI (ID_SOTRUDNIK) VALUES (@p0)", sotrudnik)
         Valbenia.proverka()
         Assert.True(Forms.show_zadacha.Visible)
         Assert.Equal(task, Valbenia.id_show)
         Assert.Equal(System.Drawing.Color.Red.ToArgb(), TrayColour())
 
-        Insert("INSERT INTO ZADACHI_USERS_KNOW (ID_USER, ID_ZADACHI) VALUES (@p0, @p1)", user, task)
+        Execute("INSERT INTO ZADACHI_USERS_KNOW (ID_USER, ID_ZADACHI) VALUES (@p0, @p1)", user, task)
         Valbenia.proverka()
         Assert.Equal(System.Drawing.Color.Blue.ToArgb(), TrayColour())
     End Sub
