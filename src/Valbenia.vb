@@ -39,6 +39,8 @@ Public Class Valbenia
                 Return sqlTable
             End If
         Catch ex As Exception
+            conn.Close()
+            MsgBox(ex.Message)
             Return Nothing
         End Try
         Return Nothing
@@ -72,6 +74,7 @@ Public Class Valbenia
         Try
             Dim query As String = "SELECT ID FROM ZADACHI WHERE ID_SOTRUDNIK ='" & get_sotrudnik_id(user_id) & "'"
             Dim mydata As DataTable = my_query(query)
+            Is_beep = False
             For Each row As DataRow In mydata.Rows
                 If proverka_sostoyaniya(row("ID")) = False Then
                     Beep()
@@ -80,10 +83,10 @@ Public Class Valbenia
                     Is_beep = True
                     id_show = row("ID")
                     show_zadacha.Show()
-                    show_zadacha.WebBrowser1.Url = New System.Uri("http://tasks.example/index.php?a=902&ad=autorize&ID=" & row("ID").ToString & "&login=" & My.Settings.suser & "&password=" & My.Settings.spassword)
+                    show_zadacha.WebBrowser1.Url = New System.Uri("http://tasks.example/index.php?a=902&ad=autorize&ID=" & row("ID").ToString & "&login=" & System.Uri.EscapeDataString(My.Settings.suser) & "&password=" & System.Uri.EscapeDataString(My.Settings.spassword))
 
                     Form1.NotifyIcon1.Icon = My.Resources.message
-                Else
+                ElseIf Not Is_beep Then
                     Form1.NotifyIcon1.Icon = My.Resources.favicon
                 End If
             Next
