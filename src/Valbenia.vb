@@ -14,7 +14,7 @@ Public Class Valbenia
         Dim connection As MySqlConnection = New MySqlConnection(connectionString)
         Return connection
     End Function
-    Public Shared Function return_conncection() As MySqlConnection
+    Public Shared Function return_connection() As MySqlConnection
         Return connect_mysql(My.Settings.server, My.Settings.user, My.Settings.password, My.Settings.port, My.Settings.db)
     End Function
     Public Shared Function my_query(ByVal query As String) As DataTable
@@ -22,7 +22,7 @@ Public Class Valbenia
 
         Dim sqlTable As DataTable = New DataTable
 
-        Dim conn As MySqlConnection = return_conncection()
+        Dim conn As MySqlConnection = return_connection()
         Try
             conn.Open()
         Catch ex As Exception

@@ -27,7 +27,7 @@ Public Class InformerTests
     End Sub
 
     Private Function Execute(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
-        Using conn As MySqlConnection = Valbenia.return_conncection()
+        Using conn As MySqlConnection = Valbenia.return_connection()
             conn.Open()
             Dim command As New MySqlCommand(sql, conn)
             For i As Integer = 0 To values.Length - 1
