@@ -11,8 +11,7 @@ Public Class Valbenia
                                          "User Id=" & user & ";password=" & password & ";" & _
                                          "Persist Security Info=True;" & _
                                          "database=" & database
-        Dim connection As MySqlConnection = New MySqlConnection(connectionString)
-        Return connection
+        Return New MySqlConnection(connectionString)
     End Function
     Public Shared Function return_connection() As MySqlConnection
         Return connect_mysql(My.Settings.server, My.Settings.user, My.Settings.password, My.Settings.port, My.Settings.db)
